@@ -57,7 +57,7 @@ Public Class frmMain
         chk24H.Checked = ToInt(GetSetting("JaldetorUa Light", "Settings", "24h", "0"), 0) = 1
         chkQuarter.Checked = ToInt(GetSetting("JaldetorUa Light", "Settings", "Quarter", "0"), 0) = 1
         ' The default "1" makes rounded announcements the first-run setting.
-        chkCirca.Checked = ToInt(GetSetting("JaldetorUa Light", "Settings", "Circa", "1"), 0) = 1
+        chkCirca.Checked = ToInt(GetSetting("JaldetorUa Light", "Settings", "Circa", "1"), 1) = 1
         WindowState = ToEnum(Of FormWindowState)(GetSetting("JaldetorUa Light", "Settings", "WindowState", Int(FormWindowState.Normal).ToString), FormWindowState.Normal)
 
         ' Intervall wählen
