@@ -1,0 +1,113 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' One test for each job of the program, through frmMain as My.Application shows it.
+''' </summary>
+Public Class JobTests
+    Implements IDisposable
+
+    Private _frmMain As frmMain
+
+    Public Sub New()
+        ClearSettings()
+        _frmMain = ShowForm()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _frmMain.Dispose()
+        ClearSettings()
+    End Sub
+
+    <Fact>
+    Public Sub Start_ListsIntervalsAndDrawsTheDialEverySecond()
+        With _frmMain.cboInterval
+            Assert.Equal(11, .Items.Count)
+            Assert.Equal("Nie", .Text)
+            Assert.Equal("Alle 6 Stunden", .GetItemText(.Items(10)))
+        End With
+        Pump(600)
+        Dim bmpDial As Bitmap = _frmMain.picClock.Image
+        Assert.Contains(Enumerable.Range(0, 48 * 48), Function(intPixel) bmpDial.GetPixel(intPixel Mod 48, intPixel \ 48).A > 0)
+        Pump(1100)
+        Assert.NotSame(bmpDial, _frmMain.picClock.Image)
+    End Sub
+
+    <Fact>
+    Public Sub SpeakNow_PlaysTheWordsForNowOnEachPress()
+        Dim suaJaldetorUa As JaldetorUa = PrivateField(_frmMain, "_suaJaldetorUa")
+        For intPress As Integer = 1 To 2
+            Dim strWords As String = QueuedWords(suaJaldetorUa, AddressOf _frmMain.btnSpeak.PerformClick)
+            Dim strExpected As String = QueuedWords(suaJaldetorUa, Sub() suaJaldetorUa.SpeakTime(Now, False, False, True))
+            Assert.Equal(strExpected, strWords)
+            _frmMain.btnSpeak.PerformClick()
+            Assert.True(Threading.SpinWait.SpinUntil(Function() suaJaldetorUa.Speaking, 5000))
+            Assert.True(Threading.SpinWait.SpinUntil(Function() Not suaJaldetorUa.Speaking, 10000))
+            Assert.Empty(QueuedWords(suaJaldetorUa, Sub() Return))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub AutoAnnounce_RunsForAChosenIntervalAndStopsForNie()
+        Dim suaJaldetorUa As JaldetorUa = PrivateField(_frmMain, "_suaJaldetorUa")
+        _frmMain.cboInterval.SelectedIndex = 1
+        Assert.True(_frmMain.tmrAuto.Enabled)
+        ' Every second since midnight is a multiple of one second.
+        _frmMain.GetType().GetField("_intInterval", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(_frmMain, 1)
+        Assert.NotEmpty(QueuedWords(suaJaldetorUa, Sub() Pump(600)))
+        _frmMain.cboInterval.SelectedIndex = 0
+        Assert.False(_frmMain.tmrAuto.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub TwentyFourHours_TurnsQuarterPhrasingOff()
+        _frmMain.chkQuarter.Checked = True
+        _frmMain.chk24H.Checked = True
+        Assert.False(_frmMain.chkQuarter.Checked)
+        Assert.False(_frmMain.chkQuarter.Enabled)
+        _frmMain.chk24H.Checked = False
+        Assert.True(_frmMain.chkQuarter.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub Options_AreKeptBetweenRuns()
+        _frmMain.cboInterval.SelectedIndex = 3
+        _frmMain.chk24H.Checked = True
+        _frmMain.chkCirca.Checked = False
+        CallPrivate(_frmMain, "OnFormClosing", New FormClosingEventArgs(CloseReason.WindowsShutDown, False))
+        _frmMain.Dispose()
+        _frmMain = ShowForm()
+        Assert.Equal("Alle 5 Minuten", _frmMain.cboInterval.Text)
+        Assert.True(_frmMain.tmrAuto.Enabled)
+        Assert.True(_frmMain.chk24H.Checked)
+        Assert.False(_frmMain.chkQuarter.Enabled)
+        Assert.False(_frmMain.chkCirca.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub Options_FallBackToFirstRunDefaultsForUnreadableValues()
+        _frmMain.Dispose()
+        For Each strKey As String In {"Interval", "24h", "Quarter", "Circa", "WindowState"}
+            SaveSetting(APP_NAME, "Settings", strKey, "kaputt")
+        Next
+        _frmMain = ShowForm()
+        Assert.Equal("Nie", _frmMain.cboInterval.Text)
+        Assert.False(_frmMain.chk24H.Checked)
+        Assert.False(_frmMain.chkQuarter.Checked)
+        Assert.True(_frmMain.chkCirca.Checked)
+        Assert.Equal(FormWindowState.Normal, _frmMain.WindowState)
+    End Sub
+
+    <Fact>
+    Public Sub Tray_HidesTheMinimizedWindowAndTheIconBringsItBack()
+        _frmMain.WindowState = FormWindowState.Minimized
+        Pump(100)
+        Assert.False(_frmMain.Visible)
+        Assert.True(_frmMain.nicIcon.Visible)
+        Assert.Equal(15000, _frmMain.tmrClock.Interval)
+        CallPrivate(_frmMain, "nicIcon_Click", _frmMain.nicIcon, EventArgs.Empty)
+        Pump(100)
+        Assert.True(_frmMain.Visible)
+        Assert.False(_frmMain.nicIcon.Visible)
+        Assert.True(_frmMain.tmrClock.Interval <= 1000)
+    End Sub
+End Class
