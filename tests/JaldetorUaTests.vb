@@ -17,6 +17,7 @@ Public Class JaldetorUaTests
     <InlineData("14:10", True, True, True, "10 nach 14 uhr")>
     <InlineData("14:21", False, False, False, "2 uhr 1 und 20")>
     <InlineData("14:45", False, True, False, "3v viertel 3")>
+    <InlineData("14:45", True, True, False, "14 uhr 5 und 40")>
     Public Sub SpeakTime_QueuesTheWordsForEachPhrasing(ByVal strTime As String, ByVal bool24H As Boolean, ByVal boolQuarter As Boolean, ByVal boolCirca As Boolean, ByVal strExpected As String)
         Dim suaJaldetorUa As New JaldetorUa
         Dim datTime As Date = Date.Parse("2026-12-15 " & strTime)

@@ -35,14 +35,22 @@ Public Class JobTests
     <Fact>
     Public Sub SpeakNow_PlaysTheWordsForNowOnEachPress()
         Dim suaJaldetorUa As JaldetorUa = PrivateField(_frmMain, "_suaJaldetorUa")
+        Dim strExpected As String = QueuedWords(suaJaldetorUa, Sub() suaJaldetorUa.SpeakTime(Now, False, False, True))
+        Assert.Equal(strExpected, QueuedWords(suaJaldetorUa, AddressOf _frmMain.btnSpeak.PerformClick))
         For intPress As Integer = 1 To 2
-            Dim strWords As String = QueuedWords(suaJaldetorUa, AddressOf _frmMain.btnSpeak.PerformClick)
-            Dim strExpected As String = QueuedWords(suaJaldetorUa, Sub() suaJaldetorUa.SpeakTime(Now, False, False, True))
-            Assert.Equal(strExpected, strWords)
-            _frmMain.btnSpeak.PerformClick()
-            Assert.True(Threading.SpinWait.SpinUntil(Function() suaJaldetorUa.Speaking, 5000))
+            Assert.True(SpeakingBetweenWords(suaJaldetorUa, AddressOf PressSpeakOften))
             Assert.True(Threading.SpinWait.SpinUntil(Function() Not suaJaldetorUa.Speaking, 10000))
             Assert.Empty(QueuedWords(suaJaldetorUa, Sub() Return))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Clips play in well under a millisecond on the sound stand-in; many presses make the
+    ''' playback long enough to be seen.
+    ''' </summary>
+    Private Sub PressSpeakOften()
+        For intPress As Integer = 1 To 100
+            _frmMain.btnSpeak.PerformClick()
         Next
     End Sub
 
@@ -71,16 +79,30 @@ Public Class JobTests
     <Fact>
     Public Sub Options_AreKeptBetweenRuns()
         _frmMain.cboInterval.SelectedIndex = 3
-        _frmMain.chk24H.Checked = True
+        _frmMain.chkQuarter.Checked = True
         _frmMain.chkCirca.Checked = False
+        Restart()
+        Assert.Equal("Alle 5 Minuten", _frmMain.cboInterval.Text)
+        Assert.True(_frmMain.tmrAuto.Enabled)
+        Assert.True(_frmMain.chkQuarter.Checked)
+        Assert.False(_frmMain.chkCirca.Checked)
+        _frmMain.chk24H.Checked = True
+        _frmMain.WindowState = FormWindowState.Minimized
+        Pump(300)
+        Restart()
+        Assert.True(_frmMain.chk24H.Checked)
+        Assert.False(_frmMain.chkQuarter.Enabled)
+        ' Mono shows a window normal whatever state Load gives it, so the stored state is read.
+        Assert.Equal(CInt(FormWindowState.Minimized).ToString, GetSetting(APP_NAME, "Settings", "WindowState"))
+    End Sub
+
+    ''' <summary>
+    ''' Closes the window as a shutdown does, without the question, and shows a new one.
+    ''' </summary>
+    Private Sub Restart()
         CallPrivate(_frmMain, "OnFormClosing", New FormClosingEventArgs(CloseReason.WindowsShutDown, False))
         _frmMain.Dispose()
         _frmMain = ShowForm()
-        Assert.Equal("Alle 5 Minuten", _frmMain.cboInterval.Text)
-        Assert.True(_frmMain.tmrAuto.Enabled)
-        Assert.True(_frmMain.chk24H.Checked)
-        Assert.False(_frmMain.chkQuarter.Enabled)
-        Assert.False(_frmMain.chkCirca.Checked)
     End Sub
 
     <Fact>
@@ -100,12 +122,12 @@ Public Class JobTests
     <Fact>
     Public Sub Tray_HidesTheMinimizedWindowAndTheIconBringsItBack()
         _frmMain.WindowState = FormWindowState.Minimized
-        Pump(100)
+        Pump(300)
         Assert.False(_frmMain.Visible)
         Assert.True(_frmMain.nicIcon.Visible)
         Assert.Equal(15000, _frmMain.tmrClock.Interval)
         CallPrivate(_frmMain, "nicIcon_Click", _frmMain.nicIcon, EventArgs.Empty)
-        Pump(100)
+        Pump(300)
         Assert.True(_frmMain.Visible)
         Assert.False(_frmMain.nicIcon.Visible)
         Assert.True(_frmMain.tmrClock.Interval <= 1000)

@@ -43,6 +43,27 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
+    ''' Queues the words of the call while the play timer is held off, then waits until the timer
+    ''' has played some of them: between two words, with the queue's lock held, Speaking is set.
+    ''' </summary>
+    Friend Function SpeakingBetweenWords(ByVal suaJaldetorUa As JaldetorUa, ByVal actSpeak As Action) As Boolean
+        Dim queSpeak As Queue(Of String) = PrivateField(suaJaldetorUa, "_queSpeak")
+        Dim intQueued As Integer
+        SyncLock queSpeak
+            actSpeak()
+            intQueued = queSpeak.Count
+        End SyncLock
+        Dim swWatch As Stopwatch = Stopwatch.StartNew()
+        Do While swWatch.ElapsedMilliseconds < 5000
+            Threading.Thread.Sleep(1)
+            SyncLock queSpeak
+                If queSpeak.Count < intQueued Then Return queSpeak.Count > 0 AndAlso suaJaldetorUa.Speaking
+            End SyncLock
+        Loop
+        Return False
+    End Function
+
+    ''' <summary>
     ''' Takes the words that a call queues while holding the queue's lock, so the play timer
     ''' cannot take them first.
     ''' </summary>
