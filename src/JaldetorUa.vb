@@ -129,7 +129,7 @@ Public Class JaldetorUa
                 'Determine number of minutes to speak now
                 If intMinutes1 >= 3 Then
                     ' Minutes ending in 3 or 4 round up and 1 or 2 round down, e.g. 2:43 gives
-                    ' 45, 2:57 gives 60, 2:02 gives 0.
+                    ' 45, 2:58 gives 60, 2:02 gives 0.
                     intUnits += 5 - intMinutes1
                 Else
                     intUnits -= intMinutes1
