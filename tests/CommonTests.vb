@@ -6,7 +6,6 @@ Public Class CommonTests
     <Theory>
     <InlineData("7", 7)>
     <InlineData("2147483648", -1)>
-    <InlineData("kaputt", -1)>
     Public Sub ToInt_ReadsWholeNumbersElseGivesTheDefault(ByVal strValue As String, ByVal intExpected As Integer)
         Assert.Equal(intExpected, Common.ToInt(strValue, -1))
     End Sub

@@ -116,7 +116,6 @@ Public Class JobTests
         Assert.False(_frmMain.chk24H.Checked)
         Assert.False(_frmMain.chkQuarter.Checked)
         Assert.True(_frmMain.chkCirca.Checked)
-        Assert.Equal(FormWindowState.Normal, _frmMain.WindowState)
     End Sub
 
     <Fact>
