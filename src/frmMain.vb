@@ -3,6 +3,8 @@ Public Class frmMain
     Private _suaJaldetorUa As New JaldetorUa
     Private _intInterval As Integer = 0
 
+    Private Declare Function DestroyIcon Lib "user32" (ByVal hIcon As IntPtr) As Boolean
+
     Private Sub frmMain_FormClosing(ByVal sender As Object, _
         ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
@@ -128,16 +130,22 @@ Public Class frmMain
 
         g2.Dispose()
         g.Dispose()
+        penH.Dispose()
+        penM.Dispose()
+        penS.Dispose()
 
         ' Icons zuweisen
-        Dim icIcon As Icon = Icon.FromHandle(bmpIcon.GetHicon)
+        ' The copy owns its handle, so the bitmap's handle is destroyed at once (user32 is
+        ' Windows only); the window and the tray keep the copy until the next call disposes it.
+        Dim hIcon As IntPtr = bmpIcon.GetHicon
+        Dim icIcon As Icon = Icon.FromHandle(hIcon).Clone
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
         Me.Icon.Dispose()
         nicIcon.Icon.Dispose()
         picClock.Image.Dispose()
         Me.Icon = icIcon
         nicIcon.Icon = icIcon
         bmpIcon.Dispose()
-        icIcon.Dispose()
         picClock.Image = bmpClock
     End Sub
 
