@@ -98,11 +98,11 @@ Public Class JaldetorUa
             intTenths = datTime.Hour
             intUnits = datTime.Minute
             ' The coming hour, which "viertel", "halb" and "vor" phrases name; 23 wraps to 0,
-            ' which then becomes 12.
+            ' which 12-hour style names 12.
             intHour1 = (intTenths + 1) Mod 24
 
             'Hour "zero" does not exist in 12-hour clock
-            If intHour1 = 0 Then
+            If intHour1 = 0 And Not bool24H Then
                 intHour1 = 12
             End If
 
@@ -110,6 +110,9 @@ Public Class JaldetorUa
             If (Not bool24H) And (intTenths > 12) Then
                 ' Hours 13 to 23 become 1 to 11; 12 stays 12.
                 intTenths = intTenths Mod 12
+            End If
+            If (Not bool24H) And (intTenths = 0) Then
+                intTenths = 12
             End If
             If (Not bool24H) And (intHour1 > 12) Then
                 intHour1 = intHour1 Mod 12

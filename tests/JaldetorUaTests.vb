@@ -15,6 +15,7 @@ Public Class JaldetorUaTests
     <InlineData("13:05", False, False, True, "5 nach 1s")>
     <InlineData("14:58", False, False, True, "3 uhr")>
     <InlineData("14:10", True, True, True, "10 nach 14 uhr")>
+    <InlineData("23:45", True, False, True, "viertel vor 0 uhr")>
     <InlineData("14:21", False, False, False, "2 uhr 1 und 20")>
     <InlineData("14:45", False, True, False, "3v viertel 3")>
     <InlineData("14:45", True, True, False, "14 uhr 5 und 40")>
