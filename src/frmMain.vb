@@ -137,9 +137,9 @@ Public Class frmMain
         ' Icons zuweisen
         ' The copy owns its handle, so the bitmap's handle is destroyed at once (user32 is
         ' Windows only); the window and the tray keep the copy until the next call disposes it.
-        Dim hIcon As IntPtr = bmpIcon.GetHicon
-        Dim icIcon As Icon = Icon.FromHandle(hIcon).Clone
-        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(hIcon)
+        Dim ptrIcon As IntPtr = bmpIcon.GetHicon
+        Dim icIcon As Icon = Icon.FromHandle(ptrIcon).Clone
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then DestroyIcon(ptrIcon)
         Me.Icon.Dispose()
         nicIcon.Icon.Dispose()
         picClock.Image.Dispose()
