@@ -84,10 +84,9 @@ Public Class JaldetorUa
                          ByVal bool24H As Boolean, _
                          ByVal boolQuarter As Boolean, _
                          ByVal boolCirca As Boolean)
-        ' intTenths holds the hour and intUnits the minute here, whatever the names suggest.
-        Dim intTenths As Integer = 0
-        Dim intUnits As Integer = 0
-        Dim intHour1 As Integer = 0
+        Dim intHour As Integer = 0
+        Dim intMinutes As Integer = 0
+        Dim intNextHour As Integer = 0
 
         'Speaking not active at the moment?
         If Not _boolSpeaking Then
@@ -95,130 +94,130 @@ Public Class JaldetorUa
             ' counts minutes.
             boolQuarter = boolQuarter And Not bool24H
 
-            intTenths = datTime.Hour
-            intUnits = datTime.Minute
+            intHour = datTime.Hour
+            intMinutes = datTime.Minute
             ' The coming hour, which "viertel", "halb" and "vor" phrases name; 23 wraps to 0,
             ' which 12-hour style names 12.
-            intHour1 = (intTenths + 1) Mod 24
+            intNextHour = (intHour + 1) Mod 24
 
             'Hour "zero" does not exist in 12-hour clock
-            If intHour1 = 0 And Not bool24H Then
-                intHour1 = 12
+            If intNextHour = 0 And Not bool24H Then
+                intNextHour = 12
             End If
 
             'If desired, convert time to 12-hour-clock by subtracting 12 from clock hours above 12
-            If (Not bool24H) And (intTenths > 12) Then
+            If (Not bool24H) And (intHour > 12) Then
                 ' Hours 13 to 23 become 1 to 11; 12 stays 12.
-                intTenths = intTenths Mod 12
+                intHour = intHour Mod 12
             End If
-            If (Not bool24H) And (intTenths = 0) Then
-                intTenths = 12
+            If (Not bool24H) And (intHour = 0) Then
+                intHour = 12
             End If
-            If (Not bool24H) And (intHour1 > 12) Then
-                intHour1 = intHour1 Mod 12
+            If (Not bool24H) And (intNextHour > 12) Then
+                intNextHour = intNextHour Mod 12
             End If
 
             If boolCirca Then
                 'Spoken close to the exact time
 
-                Dim intMinutes1 As Integer = intUnits Mod 5 'in various situations used for calculations
-                Dim boolHour2 As Boolean 'used to determine if speaking the next hour (instead of the last)
+                Dim intMinutesOver As Integer = intMinutes Mod 5 'minutes past the last multiple of 5
+                Dim boolNextHour As Boolean 'used to determine if speaking the next hour (instead of the last)
                 Dim boolFinished As Boolean 'used when the sentence is already spoken completely - everything has to be done after, can be done nicer, but workaround
 
                 'Initialize
-                boolHour2 = False
+                boolNextHour = False
                 boolFinished = False
 
                 'Determine number of minutes to speak now
-                If intMinutes1 >= 3 Then
+                If intMinutesOver >= 3 Then
                     ' Minutes ending in 3 or 4 round up and 1 or 2 round down, e.g. 2:43 gives
                     ' 45, 2:58 gives 60, 2:02 gives 0.
-                    intUnits += 5 - intMinutes1
+                    intMinutes += 5 - intMinutesOver
                 Else
-                    intUnits -= intMinutes1
+                    intMinutes -= intMinutesOver
                 End If
 
                 'Select what to say
 
-                Select Case intUnits
+                Select Case intMinutes
                     Case 5
-                        EnqueueNumber(intUnits)
+                        EnqueueNumber(intMinutes)
                     Case 10
-                        EnqueueNumber(intUnits)
+                        EnqueueNumber(intMinutes)
                     Case 15
                         If boolQuarter Then
                             EnqueueWord("viertel")
-                            EnqueueNumber(intHour1)
+                            EnqueueNumber(intNextHour)
                             boolFinished = True
                         Else
                             EnqueueWord("viertel")
                         End If
                     Case 20
-                        EnqueueNumber(intUnits)
+                        EnqueueNumber(intMinutes)
                     Case 25
                         EnqueueNumber(5)
                         EnqueueWord("vor")
                         EnqueueWord("halb")
-                        EnqueueNumber(intHour1)
+                        EnqueueNumber(intNextHour)
                         boolFinished = True
                     Case 30
                         EnqueueWord("halb")
-                        EnqueueNumber(intHour1)
+                        EnqueueNumber(intNextHour)
                         boolFinished = True
                     Case 35
                         EnqueueNumber(5)
                         EnqueueWord("nach")
                         EnqueueWord("halb")
-                        EnqueueNumber(intHour1)
+                        EnqueueNumber(intNextHour)
                         boolFinished = True
                     Case 40
                         ' From 40 on, the minutes left to the full hour are spoken, e.g. 40
                         ' gives 20, then "vor" and the next hour.
-                        EnqueueNumber(60 - intUnits)
+                        EnqueueNumber(60 - intMinutes)
                     Case 45
                         If boolQuarter Then
                             ' For quarter to, the "3v" clip goes before "viertel", followed by
                             ' the coming hour.
                             EnqueueWord("3v")
                             EnqueueWord("viertel")
-                            EnqueueNumber(intHour1)
+                            EnqueueNumber(intNextHour)
                             boolFinished = True
                         Else
                             EnqueueWord("viertel")
                         End If
                     Case 50
-                        EnqueueNumber(60 - intUnits)
+                        EnqueueNumber(60 - intMinutes)
                     Case 55
-                        EnqueueNumber(60 - intUnits)
+                        EnqueueNumber(60 - intMinutes)
                 End Select
 
                 ' Rounding up from 58 or 59 reaches the next full hour, e.g. 2:58 gives 3 and
                 ' "uhr".
-                If intUnits = 60 Then
-                    EnqueueNumber(intHour1, True)
+                If intMinutes = 60 Then
+                    EnqueueNumber(intNextHour, True)
                     EnqueueWord("uhr")
                     boolFinished = True
                 End If
 
                 ' From 25 minutes on, the time is counted toward the coming hour.
-                boolHour2 = (intUnits >= 25)
+                boolNextHour = (intMinutes >= 25)
 
 
                 If Not boolFinished Then
-                    If boolHour2 Then
+                    If boolNextHour Then
                         EnqueueWord("vor")
-                        EnqueueNumber(intHour1, intUnits = 0)
+                        EnqueueNumber(intNextHour, intMinutes = 0)
                     Else
-                        If intUnits > 0 Then
+                        If intMinutes > 0 Then
                             EnqueueWord("nach")
                         End If
                         ' At a full hour the hour is followed by "uhr", so a 1 uses the form
                         ' without the "s".
-                        EnqueueNumber(intTenths, intUnits = 0)
+                        EnqueueNumber(intHour, intMinutes = 0)
                     End If
                     ' "uhr" ends full hours, and also 24-hour hours above 12, e.g. "10 nach 14
                     ' uhr".
-                    If intUnits = 0 Or intTenths > 12 Then
+                    If intMinutes = 0 Or intHour > 12 Then
                         EnqueueWord("uhr")
                     End If
                 End If
@@ -226,8 +225,8 @@ Public Class JaldetorUa
 
                 ' Only 15, 30 and 45 get quarter phrasing; minute 0 falls through to the exact
                 ' time.
-                If (boolQuarter And (intUnits Mod 15) = 0) And (intUnits > 0) Then
-                    Select Case intUnits
+                If (boolQuarter And (intMinutes Mod 15) = 0) And (intMinutes > 0) Then
+                    Select Case intMinutes
                         Case 15
                             EnqueueWord("viertel")
                         Case 30
@@ -236,13 +235,13 @@ Public Class JaldetorUa
                             EnqueueWord("3v")
                             EnqueueWord("viertel")
                     End Select
-                    EnqueueNumber(intHour1)
+                    EnqueueNumber(intNextHour)
                 Else
                     'Speak the exact time
-                    EnqueueNumber(intTenths, True)
+                    EnqueueNumber(intHour, True)
                     EnqueueWord("uhr")
-                    If intUnits > 0 Then
-                        EnqueueNumber(intUnits)
+                    If intMinutes > 0 Then
+                        EnqueueNumber(intMinutes)
                     End If
                 End If
             End If
