@@ -62,8 +62,8 @@ Public Class JaldetorUa
             If intNumber Mod 10 > 0 Then
                 ' German says the units before the tens, so 47 becomes "7", "und", "40", and
                 ' 21 uses the compound 1 clip. Negative values enqueue nothing.
-                EnqueueNumber(CInt(intNumber Mod 10), True)
-                intNumber -= CInt(intNumber Mod 10)
+                EnqueueNumber(intNumber Mod 10, True)
+                intNumber -= intNumber Mod 10
                 EnqueueWord("und")
             End If
 
