@@ -63,14 +63,14 @@ Public Class frmMain
         WindowState = ToEnum(Of FormWindowState)(GetSetting("JaldetorUa Light", "Settings", "WindowState", Int(FormWindowState.Normal).ToString), FormWindowState.Normal)
 
         ' Intervall wählen
-        For intOuter As Integer = 0 To cboInterval.Items.Count - 1
-            If GetInterval(intOuter) = _intInterval Then
+        For intIndex As Integer = 0 To cboInterval.Items.Count - 1
+            If GetInterval(intIndex) = _intInterval Then
                 ' This fires SelectedIndexChanged, which starts tmrAuto. If no entry matches,
                 ' index 0 stays selected and auto announcing stays off.
-                cboInterval.SelectedIndex = intOuter
+                cboInterval.SelectedIndex = intIndex
                 Exit For
             End If
-        Next intOuter
+        Next intIndex
     End Sub
 
     Private Sub SpeakTime()
