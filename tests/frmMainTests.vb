@@ -1,9 +1,9 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' One test for each job of the program, through frmMain as My.Application shows it.
+''' Tests of what the program does, through frmMain as My.Application shows it.
 ''' </summary>
-Public Class JobTests
+Public Class frmMainTests
     Implements IDisposable
 
     Private _frmMain As frmMain
